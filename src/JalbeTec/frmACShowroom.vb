@@ -123,6 +123,7 @@ Public Class frmACShowroom
         pbPreview.Image = Nothing
         lvCars.Items.Clear()
         lvBrands.Items.Clear()
+        cbTrack.Items.Clear()
         dttSkins = Nothing
         dttCars = Nothing
 
@@ -166,7 +167,7 @@ Public Class frmACShowroom
                 If File.Exists(dtrS("brand_img").ToString) Then
                     ' Image.FromFile keeps the file open until the image is disposed. Copying into
                     ' a new Bitmap and disposing the original releases the badge file at once.
-                    imgBrand = Image.FromFile(dtrS("brand_img").ToString)
+                    imgBrand = Image.FromFile(dtrS("brand_img").ToString.Replace("\"c, Path.DirectorySeparatorChar))
                     ilBrands.Images.Add(dtrS("brand").ToString, New Bitmap(imgBrand))
                     lvBrands.Items.Add(dtrS("brand").ToString, dtrS("brand").ToString, dtrS("brand").ToString)
                     imgBrand.Dispose()
@@ -218,7 +219,7 @@ Public Class frmACShowroom
         Application.DoEvents()
 
         For Each strFolder As String In Directory.GetDirectories(strPathAC & "\content\cars")
-            Dim strToken() As String = strFolder.Split("\")
+            Dim strToken() As String = strFolder.Split("\"c, "/"c)
             strNomeAuto = strToken(strToken.Length - 1)
             If GetCarInfo(strNomeAuto, dttInfo) Then
                 If GetPreviewImg(strNomeAuto, strPreview, strSkinDefault) Then
@@ -237,7 +238,7 @@ Public Class frmACShowroom
                         If File.Exists(.Item("preview").ToString) Then
                             ' Thumbnails are keyed by car folder; FillListViewCars shows
                             ' #nopreview for any folder without one.
-                            imgPreview = Image.FromFile(.Item("preview").ToString)
+                            imgPreview = Image.FromFile(.Item("preview").ToString.Replace("\"c, Path.DirectorySeparatorChar))
                             ilCars.Images.Add(.Item("folder").ToString, New Bitmap(imgPreview))
                             imgPreview.Dispose()
                         End If
@@ -272,7 +273,7 @@ Public Class frmACShowroom
         ' The first folder GetDirectories returns becomes the default skin, and its preview.jpg
         ' the car thumbnail. That order is whatever the file system reports.
         If astrSkins.Length > 0 Then
-            Dim astrToken() As String = astrSkins(0).Split("\")
+            Dim astrToken() As String = astrSkins(0).Split("\"c, "/"c)
             strSkinDefault = astrToken(astrToken.Length - 1)
             strPreview = astrSkins(0) & "\" & "preview.jpg"
             Return True
@@ -459,7 +460,7 @@ Public Class frmACShowroom
         dttSkins.Columns("preview").Caption = "Skin Image"
 
         For Each strFoder As String In Directory.GetDirectories(strPath)
-            Dim strToken() As String = strFoder.Split("\")
+            Dim strToken() As String = strFoder.Split("\"c, "/"c)
             strNomeSkin = strToken(strToken.Length - 1)
             tsslMain.Text = "Loading ... '" & strNomeSkin & "'"
 
@@ -518,7 +519,7 @@ Public Class frmACShowroom
         If Directory.Exists(strPath) = False Then Exit Sub
 
         For Each strFoder As String In Directory.GetDirectories(strPath)
-            Dim strToken() As String = strFoder.Split("\")
+            Dim strToken() As String = strFoder.Split("\"c, "/"c)
             strNomeTR = strToken(strToken.Length - 1).ToLower
             ' Lower-cases the folder name, then capitalizes the first letter: "SHOWROOM_2" becomes
             ' "Showroom_2". This displayed text is what later goes into TRACK=.
@@ -554,7 +555,7 @@ Public Class frmACShowroom
 
                 If File.Exists(dtrS("livery").ToString) Then
                     ' Same copy-and-dispose as for badges, so the livery files are not held open.
-                    imgLivery = Image.FromFile(dtrS("livery").ToString)
+                    imgLivery = Image.FromFile(dtrS("livery").ToString.Replace("\"c, Path.DirectorySeparatorChar))
                     ilSkins.Images.Add(dtrS("folder").ToString, New Bitmap(imgLivery))
                     lvSkins.Items.Add(dtrS("folder").ToString, dtrS("name").ToString, dtrS("folder").ToString)
                     imgLivery.Dispose()
@@ -588,7 +589,7 @@ Public Class frmACShowroom
         If File.Exists(dtrS("preview").ToString) Then
             ' The PictureBox holds only the copy, so the preview file is not held open while
             ' shown.
-            imgPreview = Image.FromFile(dtrS("preview").ToString)
+            imgPreview = Image.FromFile(dtrS("preview").ToString.Replace("\"c, Path.DirectorySeparatorChar))
             pbPreview.Image = New Bitmap(imgPreview)
             imgPreview.Dispose()
         Else

@@ -39,6 +39,12 @@ Public MustInherit Class FormTestBase
         Return frm
     End Function
 
+    ''' <summary> Selects one item as a click does, the others deselected. </summary>
+    Protected Sub Choose(ByVal lv As ListView, ByVal strKey As String)
+        lv.SelectedItems.Clear()
+        lv.Items(strKey).Selected = True
+    End Sub
+
     Protected Function Names(ByVal lv As ListView) As String()
         Return lv.Items.Cast(Of ListViewItem).Select(Function(it) it.Name).OrderBy(Function(s) s).ToArray()
     End Function

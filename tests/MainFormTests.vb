@@ -54,9 +54,9 @@ Public Class MainFormTests
     <Fact>
     Public Sub BrandShowsOnlyItsCarsAndAllCarsShowsAll()
         StartForm()
-        frm.lvBrands.Items("BMW").Selected = True
+        Choose(frm.lvBrands, "BMW")
         Assert.Equal({"bmw_m3_e30"}, Names(frm.lvCars))
-        frm.lvBrands.Items("#allcars").Selected = True
+        Choose(frm.lvBrands, "#allcars")
         Assert.Equal(3, frm.lvCars.Items.Count)
     End Sub
 
@@ -64,7 +64,7 @@ Public Class MainFormTests
     Public Sub ChoosingCarShowsDetailsSkinsAndDefaultSkin()
         File.WriteAllText(strIni, "")
         StartForm()
-        frm.lvCars.Items("abarth500").Selected = True
+        Choose(frm.lvCars, "abarth500")
 
         Dim strDefault As String = Path.GetFileName(Directory.GetDirectories(strGame & "/content/cars/abarth500/skins")(0))
         Assert.Equal("Abarth 500 EsseEsse", frm.lbCarName.Text)
@@ -79,11 +79,11 @@ Public Class MainFormTests
     <Fact>
     Public Sub ChoosingSkinShowsItsPreviewAndDetails()
         StartForm()
-        frm.lvSkins.Items("red_white").Selected = True
+        Choose(frm.lvSkins, "red_white")
         Assert.Equal("Mario Rossi", Detail(frm.lvSkinDetails, "Driver Name"))
         Assert.Equal("red_white", Detail(frm.lvSkinDetails, "Skin Folder"))
         Assert.True(CType(frm.pbPreview.Image, Bitmap).GetPixel(5, 5).G < 100)
-        frm.lvSkins.Items("yellow_black").Selected = True
+        Choose(frm.lvSkins, "yellow_black")
         Assert.True(CType(frm.pbPreview.Image, Bitmap).GetPixel(5, 5).G > 150)
     End Sub
 
@@ -91,7 +91,7 @@ Public Class MainFormTests
     Public Sub SearchesNameBrandAndDescriptionThenClearReturnsToBrand()
         File.WriteAllText(strGame & "/content/cars/ks_audi_r8/ui/ui_car.json", "{""name"": ""Dino's R8"", ""brand"": ""Audi""}")
         StartForm()
-        frm.lvBrands.Items("BMW").Selected = True
+        Choose(frm.lvBrands, "BMW")
 
         frm.edSearch.Text = "turbo"
         frm.cmdSearch.PerformClick()

@@ -1100,6 +1100,7 @@ Public Class frmACShowroom
                     lvSkins.Items(strSkinName).Remove()
                     'RILASCIA IMMAGINE PREVIEW
                     pbPreview.Image.Dispose()
+                    pbPreview.Image = Nothing
                     'RILASCIA LIVERY
                     ilSkins.Images(strSkinName).Dispose()
                     'CANCELLA SKIN

@@ -14,6 +14,7 @@ Public MustInherit Class FormTestBase
     Protected frm As frmACShowroom
 
     Protected Sub New()
+        If Not strCfgDir.StartsWith(Path.GetTempPath()) Then Throw New InvalidOperationException("Run the tests by tests/run, which points HOME at a temp folder.")
         Dim strStubs As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs")
         FileIO.FileSystem.CopyDirectory(Path.Combine(strStubs, "game"), strGame)
         Directory.CreateDirectory(strCfgDir)

@@ -24,21 +24,20 @@ Public MustInherit Class FormTestBase
         clOpt.ConfigValues("PathAC") = strGame
     End Sub
 
-    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+    Public Sub Dispose() Implements IDisposable.Dispose
         If frm IsNot Nothing Then frm.Close() : frm.Dispose()
         Directory.Delete(strTemp, True)
         Directory.Delete(strCfgDir, True)
     End Sub
 
     ''' <summary> Shows the main window as the program does and lets its Shown loading run. </summary>
-    Protected Function StartForm() As frmACShowroom
+    Protected Sub StartForm()
         frm = New frmACShowroom
         frm.Show()
         For i As Integer = 1 To 5
             Application.DoEvents()
         Next
-        Return frm
-    End Function
+    End Sub
 
     ''' <summary> Selects one item as a click does, the others deselected. </summary>
     Protected Sub Choose(ByVal lv As ListView, ByVal strKey As String)

@@ -62,7 +62,6 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub ChoosingCarShowsDetailsSkinsAndDefaultSkin()
-        File.WriteAllText(strIni, "")
         StartForm()
         Choose(frm.lvCars, "abarth500")
 

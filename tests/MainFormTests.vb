@@ -90,6 +90,7 @@ Public Class MainFormTests
     Public Sub SearchesNameBrandAndDescriptionThenClearReturnsToBrand()
         File.WriteAllText(strGame & "/content/cars/ks_audi_r8/ui/ui_car.json", "{""name"": ""Dino's R8"", ""brand"": ""Audi""}")
         StartForm()
+        Assert.Equal(frm.edSearch.Size.Width, frm.edSearch.TextBox.Width)
         Choose(frm.lvBrands, "BMW")
 
         frm.edSearch.Text = "turbo"

@@ -34,6 +34,9 @@ Public Class frmACShowroom
     ''' </summary>
     Private Sub frmACShowroom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' SEARCH FIELD WIDTH (MONO LAYS IT OUT AT THE EMPTY TEXTBOX'S WIDTH, 0, UNLESS IT HAS A MINIMUM SIZE)
+        edSearch.TextBox.MinimumSize = edSearch.Size
+
         ' DEFAULT VALUES
         SetDefaultOptions()
 

@@ -55,16 +55,25 @@ Public Class OperationsTests
     Public Sub RemoveCarDeletesFolderAndItemOnlyWhenConfirmed()
         StartForm()
         Choose(frm.lvCars, "ks_audi_r8")
-        Using dlg As New DialogAnswers("No", "Yes")
+        Using dlg As New DialogAnswers("No", "Yes", "Yes")
             frm.mnDeleteCarFolder.PerformClick()
             Assert.True(Directory.Exists(strCars & "ks_audi_r8"))
             frm.mnDeleteCarFolder.PerformClick()
             Assert.Contains("Are you sure to remove the car 'ks_audi_r8' ?", dlg.Texts(1))
+            Assert.False(Directory.Exists(strCars & "ks_audi_r8"))
+            Assert.Equal({"abarth500", "bmw_m3_e30"}, Names(frm.lvCars))
+            Assert.Equal("", frm.lbCarName.Text)
+            Assert.Empty(frm.lvSkins.Items)
+            Choose(frm.lvBrands, "#allcars")
+            Assert.Equal({"abarth500", "bmw_m3_e30"}, Names(frm.lvCars))
+
+            ' A selected car that the chosen brand hides
+            Choose(frm.lvCars, "abarth500")
+            Choose(frm.lvBrands, "BMW")
+            frm.mnDeleteCarFolder.PerformClick()
         End Using
-        Assert.False(Directory.Exists(strCars & "ks_audi_r8"))
-        Assert.Equal({"abarth500", "bmw_m3_e30"}, Names(frm.lvCars))
-        Assert.Equal("", frm.lbCarName.Text)
-        Assert.Empty(frm.lvSkins.Items)
+        Assert.False(Directory.Exists(strCars & "abarth500"))
+        Assert.Equal({"bmw_m3_e30"}, Names(frm.lvCars))
     End Sub
 
     <Fact>
@@ -81,12 +90,19 @@ Public Class OperationsTests
 
     <Fact>
     Public Sub RemoveSkinDeletesItAndReloadsSkinsOrRemovesCarOfOnlySkin()
+        Dim strSkins As String = strCars & "abarth500/skins/"
+        Dim strDefault As String = Path.GetFileName(Directory.GetDirectories(strSkins)(0))
+        Dim strOther As String = If(strDefault = "red_white", "yellow_black", "red_white")
+        ' The car's default skin, with no livery, so listed with the placeholder icon
+        File.Delete(strSkins & strDefault & "/livery.png")
         StartForm()
-        Choose(frm.lvSkins, "red_white")
+        Choose(frm.lvSkins, strDefault)
         Using dlg As New DialogAnswers("Yes", "Yes")
             frm.mnDeleteSkinFolder.PerformClick()
-            Assert.False(Directory.Exists(strCars & "abarth500/skins/red_white"))
-            Assert.Equal({"yellow_black"}, Names(frm.lvSkins))
+            Assert.False(Directory.Exists(strSkins & strDefault))
+            Assert.Equal({strOther}, Names(frm.lvSkins))
+            frm.cmd3DShowroom.PerformClick()
+            Assert.Equal("SKIN=" & strOther, IniLines()(2))
 
             Choose(frm.lvCars, "bmw_m3_e30")
             frm.tsmiORemoveSkin.PerformClick()

@@ -96,20 +96,23 @@ Public Class frmACShowroom
     End Sub
 
     ''' <summary>
-    ''' A minimized state is not stored, so the previous state is kept for the next start.
+    ''' A minimized window stores neither its state nor its size and splitters, so the previous
+    ''' ones are kept for the next start.
     ''' </summary>
     Private Sub frmACShowroom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         'Windows
-        If Me.WindowState <> FormWindowState.Minimized Then clOpt.PrefValues("Windows_State") = Me.WindowState.ToString
+        If Me.WindowState <> FormWindowState.Minimized Then
+            clOpt.PrefValues("Windows_State") = Me.WindowState.ToString
 
-        clOpt.PrefValues("Windows_Width") = Me.Width.ToString
-        clOpt.PrefValues("Windows_Height") = Me.Height.ToString
+            clOpt.PrefValues("Windows_Width") = Me.Width.ToString
+            clOpt.PrefValues("Windows_Height") = Me.Height.ToString
 
-        'Splitter
-        clOpt.PrefValues("Brands_Splitter") = scMain.SplitterDistance.ToString
-        clOpt.PrefValues("Cars_Splitter") = scCars.SplitterDistance.ToString
-        clOpt.PrefValues("Skins_Splitter") = scSkins.SplitterDistance.ToString
+            'Splitter
+            clOpt.PrefValues("Brands_Splitter") = scMain.SplitterDistance.ToString
+            clOpt.PrefValues("Cars_Splitter") = scCars.SplitterDistance.ToString
+            clOpt.PrefValues("Skins_Splitter") = scSkins.SplitterDistance.ToString
+        End If
 
         'Panel
         clOpt.PrefValues("ShowCarDetails") = CBooleanToString(mnShowCarDetails.Checked)
@@ -161,9 +164,9 @@ Public Class frmACShowroom
         lvBrands.Items.Add("#allcars", "#All Cars", "#allcars")
 
         For Each dtrS As Data.DataRow In dttCars.Rows
-            ' The image key doubles as a record of brands already seen: once a brand's badge is
-            ' stored, later cars of that brand are skipped.
-            If ilBrands.Images.Item(dtrS("brand").ToString) Is Nothing Then
+            ' The item key doubles as a record of brands already seen: once a brand is listed,
+            ' with its badge or without, later cars of that brand are skipped.
+            If lvBrands.Items(dtrS("brand").ToString) Is Nothing Then
                 tsslMain.Text = "Loading ... '" & dtrS("brand_img").ToString & "'"
                 Application.DoEvents()
 
@@ -396,7 +399,7 @@ Public Class frmACShowroom
 
     ''' <summary>
     ''' The car's default skin is chosen before the skin list is loaded. ShowPreviewSkin replaces it
-    ''' only if that skin has a row.
+    ''' only if that skin has a row; with none (the skin was removed), the first listed skin is shown.
     ''' </summary>
     Public Sub ShowCarDetail(ByVal strFolder As String)
         Dim dtrS As Data.DataRow = Nothing
@@ -419,6 +422,7 @@ Public Class frmACShowroom
         CaricaSkins(strFolder)
         ' RICERCA SKIN DEFAULT
         ShowPreviewSkin(strSelectedSkin)
+        If dttSkins.Select("folder='" & strSelectedSkin.Replace("'", "''") & "'").Length = 0 AndAlso dttSkins.Rows.Count > 0 Then ShowPreviewSkin(dttSkins.Rows(0)("folder").ToString)
 
     End Sub
 
@@ -1105,7 +1109,7 @@ Public Class frmACShowroom
                     pbPreview.Image.Dispose()
                     pbPreview.Image = Nothing
                     'RILASCIA LIVERY
-                    ilSkins.Images(strSkinName).Dispose()
+                    If ilSkins.Images(strSkinName) IsNot Nothing Then ilSkins.Images(strSkinName).Dispose()
                     'CANCELLA SKIN
                     DeletePath(strPathSkin)
 
@@ -1135,7 +1139,11 @@ Public Class frmACShowroom
         DeletePath(strPath)
 
         'TOLGO DALL'ELENCO DELLE AUTO
-        lvCars.Items(strName).Remove()
+        ' Also from the cars table, so no later brand or search lists it; the item may be hidden.
+        lvCars.Items.RemoveByKey(strName)
+        For Each dtrS As Data.DataRow In dttCars.Select("folder='" & strName.Replace("'", "''") & "'")
+            dttCars.Rows.Remove(dtrS)
+        Next
 
         'CHIUDO CAR AL RIENTRO DELLA SELEZIONE NELLA LIST
         CloseCar()

@@ -59,7 +59,7 @@ Module modMain
         Public Sub SetFileCFG()
 
             ' Nome file di configurazione parametri
-            Me.strFileCFG = CStr(Path.GetDirectoryName(Application.ExecutablePath) & "\" & Application.ProductName & ".cfg")
+            Me.strFileCFG = Path.GetDirectoryName(Application.ExecutablePath) & "\" & Application.ProductName & ".cfg"
 
         End Sub
 
@@ -163,8 +163,7 @@ Module modMain
             TmpDS = Me.dsConfig.Clone
 
             ' Without a file the current values stay and nothing is thrown.
-            If Not File.Exists(Me.strFileCFG) Then
-            Else
+            If File.Exists(Me.strFileCFG) Then
 
                 ' Carice file di impostazione
                 TmpDS.ReadXml(Me.strFileCFG)

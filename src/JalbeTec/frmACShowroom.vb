@@ -676,18 +676,18 @@ Public Class frmACShowroom
 
     Public Sub CaricaDefault()
 
-        Dim strPathCar As String = ""
+        Dim strPathCfg As String = ""
         Dim strShowroomStart As String = ""
-        Dim strCar As String = ""
-        Dim stCar() As String
+        Dim strLine As String = ""
+        Dim astrLine() As String
         Dim strMacchina As String = ""
         Dim strLivrea As String = ""
         Dim strCircuito As String = ""
 
-        strPathCar = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Assetto Corsa\cfg"
-        strShowroomStart = strPathCar & "\showroom_start.ini"
+        strPathCfg = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Assetto Corsa\cfg"
+        strShowroomStart = strPathCfg & "\showroom_start.ini"
 
-        If Directory.Exists(strPathCar) = False OrElse File.Exists(strShowroomStart) = False Then Exit Sub
+        If Directory.Exists(strPathCfg) = False OrElse File.Exists(strShowroomStart) = False Then Exit Sub
 
         Dim reader As IO.StreamReader = New IO.StreamReader(strShowroomStart)
 
@@ -695,17 +695,17 @@ Public Class frmACShowroom
         ' Splitting on '=' keeps only the text up to a second '=', so "SKIN=a=b" reads as "a".
         While reader.Peek >= 0
 
-            strCar = reader.ReadLine
+            strLine = reader.ReadLine
 
-            stCar = strCar.Split("=")
-            If stCar.Length > 1 Then
-                Select Case stCar(0).ToUpper
+            astrLine = strLine.Split("=")
+            If astrLine.Length > 1 Then
+                Select Case astrLine(0).ToUpper
                     Case "CAR"
-                        strMacchina = stCar(1)
+                        strMacchina = astrLine(1)
                     Case "SKIN"
-                        strLivrea = stCar(1)
+                        strLivrea = astrLine(1)
                     Case "TRACK"
-                        strCircuito = stCar(1)
+                        strCircuito = astrLine(1)
                 End Select
             End If
         End While
@@ -755,10 +755,10 @@ Public Class frmACShowroom
 
     Public Function CambiaFileIniAC() As Boolean
 
-        Dim strPathCar As String = ""
+        Dim strPathCfg As String = ""
         Dim strShowroomStart As String = ""
         Dim strShowroomChange As String = ""
-        Dim strCar As String
+        Dim strLine As String
 
         Try
             If strSelectedCar = "" Or strSelectedSkin = "" Then
@@ -766,11 +766,11 @@ Public Class frmACShowroom
                 Return False
             End If
 
-            strPathCar = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Assetto Corsa\cfg"
-            strShowroomStart = strPathCar & "\showroom_start.ini"
-            strShowroomChange = strPathCar & "\showroom_start.tmp"
+            strPathCfg = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Assetto Corsa\cfg"
+            strShowroomStart = strPathCfg & "\showroom_start.ini"
+            strShowroomChange = strPathCfg & "\showroom_start.tmp"
 
-            If Directory.Exists(strPathCar) = False Then
+            If Directory.Exists(strPathCfg) = False Then
                 MsgBox("Path file ini not found.", MsgBoxStyle.Critical, "Error")
                 Return False
             End If
@@ -789,15 +789,15 @@ Public Class frmACShowroom
                 ' space before '='. So "car=x" or "CAR = x" is copied unchanged, and a key absent
                 ' from the file is not added. Strings.Left returns the whole string for shorter
                 ' lines, so blank lines pass through.
-                strCar = reader.ReadLine
+                strLine = reader.ReadLine
 
                 'SOSTITUISCE VALORI
-                If Strings.Left(strCar, 4) = "CAR=" Then strCar = "CAR=" & strSelectedCar
-                If Strings.Left(strCar, 5) = "SKIN=" Then strCar = "SKIN=" & strSelectedSkin
-                If Strings.Left(strCar, 6) = "TRACK=" Then strCar = "TRACK=" & strSelectedTrack
+                If Strings.Left(strLine, 4) = "CAR=" Then strLine = "CAR=" & strSelectedCar
+                If Strings.Left(strLine, 5) = "SKIN=" Then strLine = "SKIN=" & strSelectedSkin
+                If Strings.Left(strLine, 6) = "TRACK=" Then strLine = "TRACK=" & strSelectedTrack
 
                 'SCRIVE NUOVO FILE INI
-                writer.WriteLine(strCar)
+                writer.WriteLine(strLine)
             End While
 
             ' Both streams are closed before the original is deleted and the temporary file
